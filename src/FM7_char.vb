@@ -1,0 +1,254 @@
+Public Class FM7_char
+    Dim DotX As Integer
+    Dim DotY As Integer
+
+    Dim Gr As Graphics
+    Dim Bm As Bitmap
+    Dim D() As Short
+    Dim Dn As Integer = 0
+    Dim Cnt As Integer = 0
+
+    Private Sub FM7_char_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim S As String
+
+        With picDisp
+            Bm = New Bitmap(.Width, .Height)
+            .Image = Bm
+            Gr = Graphics.FromImage(.Image)
+        End With
+
+        S = System.Windows.Forms.Application.StartupPath
+        If S.EndsWith("\") = False Then S = S & "\"
+        S = S & "data\"
+        dlgLoad.InitialDirectory = S
+        dlgSave.InitialDirectory = S
+    End Sub
+
+    Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
+        DotX = Convert.ToInt32(txtX.Text)
+        DotY = Convert.ToInt32(txtY.Text)
+
+        ' Word count for three planes of DotX*DotY dots, each plane rounded up to whole bytes. For
+        ' 32 by 16: 512 dots is 64 bytes, times 3 is 192 bytes, which is 96 words.
+        Dn = ((DotX * DotY + 7) \ 8 * 3 + 1) \ 2
+        ReDim D(Dn)
+        lstData.Items.Clear()
+
+        Gr.Clear(Color.White)
+        picDisp.Refresh()
+        txtData.Clear()
+        txtData.Focus()
+
+        Cnt = 0
+
+        grpInput.Enabled = True
+        txtData.Focus()
+    End Sub
+
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        lstData.Items.Clear()
+
+        Gr.Clear(Color.White)
+        picDisp.Refresh()
+        txtData.Clear()
+        txtData.Focus()
+
+        Cnt = 0
+    End Sub
+
+    Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoad.Click
+        Dim S As String
+        Dim I As Integer
+        Dim FileName As String
+
+        dlgLoad.Filter = "Data File (*.dat)|*.dat|All File (*.*)|*.*"
+        If dlgLoad.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            FileName = dlgLoad.FileName
+
+            Cnt = 0
+            FileOpen(1, FileName, OpenMode.Input, OpenAccess.Default)
+            While Not EOF(1)
+                Try
+                    ' If a read fails, the words read so far stay loaded and Cnt counts only them.
+                    Input(1, D(Cnt))
+                    Cnt = Cnt + 1
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit While
+                End Try
+            End While
+
+            FileClose(1)
+
+            lstData.Items.Clear()
+
+            For I = 0 To Cnt - 1
+                If rad10.Checked = True Then
+                    lstData.Items.Add(D(I).ToString)
+                Else
+                    ' Negative values print in two's complement, e.g. -1 as "ffff". The padding
+                    ' keeps four digits, so 3F shows as "003f".
+                    S = Convert.ToString(D(I), 16)
+                    S = "0000" & S
+                    S = S.Substring(S.Length - 4)
+                    lstData.Items.Add(S)
+                End If
+            Next I
+
+            lstData.SelectedIndex = lstData.Items.Count - 1
+            txtData.Focus()
+        End If
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim I As Integer
+        Dim FileName As String
+
+        dlgSave.Filter = "Data File (*.dat)|*.dat|All File (*.*)|*.*"
+        dlgSave.DefaultExt = "dat"
+        If dlgSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            FileName = dlgSave.FileName
+
+            FileOpen(1, FileName, OpenMode.Output, OpenAccess.Default)
+            For I = 0 To Cnt - 1
+                ' Words are always written in decimal, one per line, whatever radix is shown.
+                PrintLine(1, D(I))
+            Next I
+            FileClose(1)
+        End If
+    End Sub
+
+    Private Sub txtData_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtData.KeyPress
+        Dim S As String
+        Dim C As Char
+
+        C = e.KeyChar
+
+        If (C >= "0"c AndAlso C <= "9"c) OrElse C = CChar(vbBack) Then
+            Exit Sub
+        End If
+
+        If C = "-"c Then
+            If rad16.Checked = True Then
+                e.Handled = True
+            End If
+        ElseIf (C >= "a"c AndAlso C <= "z"c) OrElse (C >= "A"c AndAlso C <= "Z"c) Then
+            If rad10.Checked = True Then
+                e.Handled = True
+            End If
+        ElseIf C = CChar(vbCr) Then
+            If txtData.Text <> "" Then
+                Try
+                    If rad10.Checked = True Then
+                        ' Values outside -32768 to 32767 throw and are reported without counting.
+                        D(Cnt) = Convert.ToInt16(txtData.Text)
+                        lstData.Items.Add(txtData.Text)
+                    Else
+                        ' Hex input from 8000 to FFFF becomes a negative Short. Bad digits or
+                        ' overflow are caught below.
+                        D(Cnt) = Convert.ToInt16(txtData.Text, 16)
+
+                        S = Convert.ToString(D(Cnt), 16)
+                        S = "0000" & S
+                        S = S.Substring(S.Length - 4)
+                        lstData.Items.Add(S)
+                    End If
+
+                    Cnt = Cnt + 1
+                    lstData.SelectedIndex = lstData.Items.Count - 1
+                Catch ex As Exception
+                    MsgBox(ex.Message, , "警告")
+                End Try
+
+                ' Selecting the text lets the next entry overwrite it.
+                txtData.SelectionStart = 0
+                txtData.SelectionLength = txtData.Text.Length
+            End If
+        Else
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub btnMake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMake.Click
+        Dim I, J As Integer
+        Dim X, Y, K, L, M, B, R, G As Integer
+        Dim TX As Short
+        Dim DotN As Integer
+        Dim Used(2) As String
+        Dim Red As Boolean
+        Dim Dot(,,) As Byte
+
+        ' Words per row, with 16 dots per word. A width of 32 gives 2 words.
+        DotN = (DotX + 7) \ 8 \ 2
+        ReDim Dot(2, DotY - 1, DotX - 1)
+
+        For I = 0 To 2
+            For X = 0 To DotY - 1
+                For Y = 0 To DotN - 1
+                    ' Each plane takes DotY*DotN consecutive words, stored row by row. Here X
+                    ' walks rows and Y walks words within a row.
+                    TX = D(I * (DotY * DotN) + X * DotN + Y)
+
+                    ' Bit 15 is the leftmost dot of each 16-dot word.
+                    For K = 15 To 0 Step -1
+                        ' 2 ^ K is a Double, so both sides widen to Long. A negative Short still
+                        ' tests bit 15 as set after sign extension.
+                        If (TX And 2 ^ K) = 0 Then
+                            Dot(I, X, Y * 16 + (15 - K)) = 0
+                        Else
+                            Dot(I, X, Y * 16 + (15 - K)) = 1
+                        End If
+                    Next K
+                Next Y
+            Next X
+        Next I
+
+        For L = 0 To DotY - 1
+            For M = 0 To DotX - 1
+                ' Plane 0 drives blue, plane 1 red and plane 2 green.
+                Red = (Dot(0, L, M) = 1)
+
+                If Red = True Then
+                    B = &HFF
+                Else
+                    B = &H0
+                End If
+
+                Red = (Dot(1, L, M) = 1)
+
+                If Red = True Then
+                    R = &HFF
+                Else
+                    R = &H0
+                End If
+
+                Red = (Dot(2, L, M) = 1)
+
+                If Red = True Then
+                    G = &HFF
+                Else
+                    G = &H0
+                End If
+
+                ' Bm is picDisp's image, so the Refresh below is needed to show it.
+                Bm.SetPixel(M, L, Color.FromArgb(&HFF, R, G, B))
+            Next M
+        Next L
+
+        picDisp.Refresh()
+    End Sub
+
+    Private Sub btnImageSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImageSave.Click
+        Dim FileName As String
+
+        dlgSave.Filter = "Data File (*.bmp)|*.bmp|All File (*.*)|*.*"
+        dlgSave.DefaultExt = "bmp"
+
+        If dlgSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            FileName = dlgSave.FileName
+
+            ' Saves the whole picture box bitmap, including area outside the DotX by DotY dots.
+            picDisp.Image.Save(FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+        End If
+    End Sub
+End Class
