@@ -30,7 +30,7 @@ Public Class FM7_char
 
         ' Word count for three planes of DotX*DotY dots, each plane rounded up to whole bytes. For
         ' 32 by 16: 512 dots is 64 bytes, times 3 is 192 bytes, which is 96 words.
-        Dn = ((DotX * DotY + 7) \ 8 * 3 + 1) \ 2
+        Dn = (((DotX * DotY + 7) \ 8) * 3 + 1) \ 2
         ReDim D(Dn)
         lstData.Items.Clear()
 
