@@ -35,6 +35,14 @@ Friend Module Driver
     Function TempFile(Extension As String) As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & Extension)
     End Function
+
+    ' Presses 保存, answering its dialog through A, and returns the lines written.
+    Function Saved(F As Form, A As Answerer) As String()
+        A.FileName = TempFile(".dat")
+        Find(Of Button)(F, "btnSave").PerformClick()
+        Saved = File.ReadAllLines(A.FileName)
+        File.Delete(A.FileName)
+    End Function
 End Module
 
 ' While it lives, gives each file dialog that opens the path FileName and presses its Open or
@@ -44,14 +52,16 @@ Friend Class Answerer
 
     ReadOnly Clock As New Timer With {.Interval = 50}
     Public ReadOnly Titles As New List(Of String)
+    Public FileName As String
 
-    Sub New(FileName As String)
+    Sub New(Optional FileName As String = "")
+        Me.FileName = FileName
         AddHandler Clock.Tick,
             Sub()
                 For Each W As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If W.Text = "Open" OrElse W.Text = "Save As" Then
                         For Each C As Control In W.Controls
-                            If TypeOf C Is ComboBox AndAlso CType(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = FileName
+                            If TypeOf C Is ComboBox AndAlso CType(C, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then C.Text = Me.FileName
                         Next
                         For Each C As Control In W.Controls
                             If C.Text = "Open" OrElse C.Text = "Save" Then CType(C, Button).PerformClick()

@@ -22,7 +22,7 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub SetSizesThreePlanesAndClearsTheInput()
-        Using F = SetUp(), A As New Answerer("")
+        Using F = SetUp(), A As New Answerer()
             Enter(F, "1", "2")
             Find(Of Button)(F, "btnMake").PerformClick()
             Assert.Equal(Color.Black.ToArgb(), Pixel(F, 0, 0))
@@ -43,7 +43,7 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub EnterListsWordsInTheChosenRadix()
-        Using F = SetUp(), A As New Answerer("")
+        Using F = SetUp(), A As New Answerer()
             Enter(F, "-2")
             Find(Of RadioButton)(F, "rad16").Checked = True
             Enter(F, "3F", "ffff")
@@ -53,16 +53,13 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub SaveWritesTheWordsInDecimal()
-        Dim FileName = TempFile(".dat")
-        Using F = SetUp(), A As New Answerer(FileName)
+        Using F = SetUp(), A As New Answerer()
             Enter(F, "5")
             Find(Of RadioButton)(F, "rad16").Checked = True
             Enter(F, "8000")
-            Find(Of Button)(F, "btnSave").PerformClick()
+            ' Print pads a number with the place of its sign before it and a space after it.
+            Assert.Equal({" 5 ", "-32768 "}, Saved(F, A))
         End Using
-        ' Print pads a number with the place of its sign before it and a space after it.
-        Assert.Equal({" 5 ", "-32768 "}, File.ReadAllLines(FileName))
-        File.Delete(FileName)
     End Sub
 
     <Fact>
@@ -92,8 +89,7 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub ClearEmptiesListPictureAndCount()
-        Dim FileName = TempFile(".dat")
-        Using F = SetUp(), A As New Answerer(FileName)
+        Using F = SetUp(), A As New Answerer()
             Enter(F, "-1", "-1")
             Find(Of Button)(F, "btnMake").PerformClick()
             Find(Of Button)(F, "btnClear").PerformClick()
@@ -101,10 +97,8 @@ Public Class FM7charTests
             Assert.Equal(Color.White.ToArgb(), Pixel(F, 0, 0))
 
             Enter(F, "4")
-            Find(Of Button)(F, "btnSave").PerformClick()
+            Assert.Equal({" 4 "}, Saved(F, A))
         End Using
-        Assert.Equal({" 4 "}, File.ReadAllLines(FileName))
-        File.Delete(FileName)
     End Sub
 
     <Fact>
@@ -116,7 +110,7 @@ Public Class FM7charTests
         Words(0) = "-32768"     ' plane 0, row 0, word 0, bit 15: dot (0, 0)
         Words(35) = "1"         ' plane 1, row 1, word 1, bit 0: dot (31, 1)
         Words(94) = "16384"     ' plane 2, row 15, word 0, bit 14: dot (1, 15)
-        Using F = SetUp(), A As New Answerer("")
+        Using F = SetUp(), A As New Answerer()
             Enter(F, Words)
             Find(Of Button)(F, "btnMake").PerformClick()
             Assert.Equal(Color.Blue.ToArgb(), Pixel(F, 0, 0))
@@ -146,16 +140,13 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub BadWordsWarnAndCountNothing()
-        Dim FileName = TempFile(".dat")
-        Using F = SetUp(), A As New Answerer(FileName)
+        Using F = SetUp(), A As New Answerer()
             Enter(F, "32768")
             Find(Of RadioButton)(F, "rad16").Checked = True
             Enter(F, "12G4", "1")
             Assert.Equal({"警告", "警告"}, A.Titles)
-            Find(Of Button)(F, "btnSave").PerformClick()
+            Assert.Equal({" 1 "}, Saved(F, A))
         End Using
-        Assert.Equal({" 1 "}, File.ReadAllLines(FileName))
-        File.Delete(FileName)
     End Sub
 
     <Fact>
