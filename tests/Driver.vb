@@ -43,6 +43,14 @@ Friend Module Driver
         Saved = File.ReadAllLines(A.FileName)
         File.Delete(A.FileName)
     End Function
+
+    ' Presses 読込 on a file of Lines, answering its dialog through A.
+    Sub Load(F As Form, A As Answerer, ParamArray Lines() As String)
+        A.FileName = TempFile(".dat")
+        File.WriteAllLines(A.FileName, Lines)
+        Find(Of Button)(F, "btnLoad").PerformClick()
+        File.Delete(A.FileName)
+    End Sub
 End Module
 
 ' While it lives, gives each file dialog that opens the path FileName and presses its Open or

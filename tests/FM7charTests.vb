@@ -64,27 +64,21 @@ Public Class FM7charTests
 
     <Fact>
     Public Sub LoadListsTheWordsOfAFile()
-        Dim FileName = TempFile(".dat")
-        File.WriteAllLines(FileName, {"-1", "63"})
-        Using F = SetUp(), A As New Answerer(FileName)
+        Using F = SetUp(), A As New Answerer()
             Find(Of RadioButton)(F, "rad16").Checked = True
-            Find(Of Button)(F, "btnLoad").PerformClick()
+            Load(F, A, "-1", "63")
             Assert.Equal({"ffff", "003f"}, Find(Of ListBox)(F, "lstData").Items.Cast(Of String)())
             Assert.Empty(A.Titles)
         End Using
-        File.Delete(FileName)
     End Sub
 
     <Fact>
     Public Sub LoadKeepsTheWordsBeforeALineThatIsNoNumber()
-        Dim FileName = TempFile(".dat")
-        File.WriteAllLines(FileName, {"7", "x", "9"})
-        Using F = SetUp(), A As New Answerer(FileName)
-            Find(Of Button)(F, "btnLoad").PerformClick()
+        Using F = SetUp(), A As New Answerer()
+            Load(F, A, "7", "x", "9")
             Assert.Equal({"7"}, Find(Of ListBox)(F, "lstData").Items.Cast(Of String)())
             Assert.Single(A.Titles)
         End Using
-        File.Delete(FileName)
     End Sub
 
     <Fact>
