@@ -25,12 +25,22 @@ Public Class FM7_char
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        DotX = Convert.ToInt32(txtX.Text)
-        DotY = Convert.ToInt32(txtY.Text)
+        Dim X, Y As Integer
 
-        ' Word count for three planes of DotX*DotY dots, each plane rounded up to whole bytes. For
-        ' 32 by 16: 512 dots is 64 bytes, times 3 is 192 bytes, which is 96 words.
-        Dn = (((DotX * DotY + 7) \ 8) * 3 + 1) \ 2
+        ' A size that is no number is reported, and the size set before stays.
+        Try
+            X = Convert.ToInt32(txtX.Text)
+            Y = Convert.ToInt32(txtY.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message, , "警告")
+            Exit Sub
+        End Try
+        DotX = X
+        DotY = Y
+
+        ' Word count for three planes of DotY rows, each row of DotX dots rounded up to whole
+        ' 16-dot words. For 32 by 16: 2 words a row, 32 words a plane, 96 words.
+        Dn = ((DotX + 15) \ 16) * DotY * 3
         ReDim D(Dn)
         lstData.Items.Clear()
 
@@ -178,9 +188,9 @@ Public Class FM7_char
         Dim Red As Boolean
         Dim Dot(,,) As Byte
 
-        ' Words per row, with 16 dots per word. A width of 32 gives 2 words.
-        DotN = (DotX + 7) \ 8 \ 2
-        ReDim Dot(2, DotY - 1, DotX - 1)
+        ' Words per row, with 16 dots per word, the last one filled out. A width of 24 gives 2 words.
+        DotN = (DotX + 15) \ 16
+        ReDim Dot(2, DotY - 1, DotN * 16 - 1)
 
         For I = 0 To 2
             For X = 0 To DotY - 1
@@ -203,8 +213,9 @@ Public Class FM7_char
             Next X
         Next I
 
-        For L = 0 To DotY - 1
-            For M = 0 To DotX - 1
+        ' Dots beyond the picture box's bitmap are not drawn.
+        For L = 0 To Math.Min(DotY, Bm.Height) - 1
+            For M = 0 To Math.Min(DotX, Bm.Width) - 1
                 ' Plane 0 drives blue, plane 1 red and plane 2 green.
                 Red = (Dot(0, L, M) = 1)
 

@@ -38,6 +38,14 @@ Public Class FM7charTests
             Next
             Assert.Equal(96, Find(Of ListBox)(F, "lstData").Items.Count)
             Assert.Empty(A.Titles)
+
+            ' A size that is no number warns, and the words and size set before stay.
+            Find(Of TextBox)(F, "txtX").Text = "100"
+            Find(Of TextBox)(F, "txtY").Text = "x"
+            Find(Of Button)(F, "btnSet").PerformClick()
+            Find(Of Button)(F, "btnMake").PerformClick()
+            Assert.Equal({"警告"}, A.Titles)
+            Assert.Equal(96, Find(Of ListBox)(F, "lstData").Items.Count)
         End Using
     End Sub
 
@@ -112,6 +120,15 @@ Public Class FM7charTests
             Assert.Equal(Color.Lime.ToArgb(), Pixel(F, 1, 15))
             Assert.Equal(Color.Black.ToArgb(), Pixel(F, 1, 0))
             Assert.Equal(Color.White.ToArgb(), Pixel(F, 32, 0))
+
+            ' 24 dots take 2 words a row; rows below the picture are not drawn.
+            Find(Of TextBox)(F, "txtX").Text = "24"
+            Find(Of TextBox)(F, "txtY").Text = "100"
+            Find(Of Button)(F, "btnSet").PerformClick()
+            Enter(F, "0", "256")
+            Find(Of Button)(F, "btnMake").PerformClick()
+            Assert.Equal(Color.Blue.ToArgb(), Pixel(F, 23, 0))
+            Assert.Equal(Color.Black.ToArgb(), Pixel(F, 7, 1))
         End Using
     End Sub
 
