@@ -180,11 +180,10 @@ Public Class FM7_char
     End Sub
 
     Private Sub btnMake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMake.Click
-        Dim I, J As Integer
+        Dim I As Integer
         Dim X, Y, K, L, M, B, R, G As Integer
         Dim TX As Short
         Dim DotN As Integer
-        Dim Used(2) As String
         Dim Red As Boolean
         Dim Dot(,,) As Byte
 
