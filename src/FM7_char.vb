@@ -184,7 +184,7 @@ Public Class FM7_char
         Dim X, Y, K, L, M, B, R, G As Integer
         Dim TX As Short
         Dim DotN As Integer
-        Dim Red As Boolean
+        Dim Lit As Boolean
         Dim Dot(,,) As Byte
 
         ' Words per row, with 16 dots per word, the last one filled out. A width of 24 gives 2 words.
@@ -216,25 +216,25 @@ Public Class FM7_char
         For L = 0 To Math.Min(DotY, Bm.Height) - 1
             For M = 0 To Math.Min(DotX, Bm.Width) - 1
                 ' Plane 0 drives blue, plane 1 red and plane 2 green.
-                Red = (Dot(0, L, M) = 1)
+                Lit = (Dot(0, L, M) = 1)
 
-                If Red = True Then
+                If Lit = True Then
                     B = &HFF
                 Else
                     B = &H0
                 End If
 
-                Red = (Dot(1, L, M) = 1)
+                Lit = (Dot(1, L, M) = 1)
 
-                If Red = True Then
+                If Lit = True Then
                     R = &HFF
                 Else
                     R = &H0
                 End If
 
-                Red = (Dot(2, L, M) = 1)
+                Lit = (Dot(2, L, M) = 1)
 
-                If Red = True Then
+                If Lit = True Then
                     G = &HFF
                 Else
                     G = &H0
