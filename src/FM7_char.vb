@@ -181,8 +181,8 @@ Public Class FM7_char
 
     Private Sub btnMake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMake.Click
         Dim I As Integer
-        Dim X, Y, K, L, M, B, R, G As Integer
-        Dim TX As Short
+        Dim Y, N, K, L, M, B, R, G As Integer
+        Dim Word As Short
         Dim DotN As Integer
         Dim Lit As Boolean
         Dim Dot(,,) As Byte
@@ -192,24 +192,23 @@ Public Class FM7_char
         ReDim Dot(2, DotY - 1, DotN * 16 - 1)
 
         For I = 0 To 2
-            For X = 0 To DotY - 1
-                For Y = 0 To DotN - 1
-                    ' Each plane takes DotY*DotN consecutive words, stored row by row. Here X
-                    ' walks rows and Y walks words within a row.
-                    TX = D(I * (DotY * DotN) + X * DotN + Y)
+            For Y = 0 To DotY - 1
+                For N = 0 To DotN - 1
+                    ' Each plane takes DotY*DotN consecutive words, stored row by row.
+                    Word = D(I * (DotY * DotN) + Y * DotN + N)
 
                     ' Bit 15 is the leftmost dot of each 16-dot word.
                     For K = 15 To 0 Step -1
                         ' 2 ^ K is a Double, so both sides widen to Long. A negative Short still
                         ' tests bit 15 as set after sign extension.
-                        If (TX And 2 ^ K) = 0 Then
-                            Dot(I, X, Y * 16 + (15 - K)) = 0
+                        If (Word And 2 ^ K) = 0 Then
+                            Dot(I, Y, N * 16 + (15 - K)) = 0
                         Else
-                            Dot(I, X, Y * 16 + (15 - K)) = 1
+                            Dot(I, Y, N * 16 + (15 - K)) = 1
                         End If
                     Next K
-                Next Y
-            Next X
+                Next N
+            Next Y
         Next I
 
         ' Dots beyond the picture box's bitmap are not drawn.
